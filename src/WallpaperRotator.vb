@@ -99,10 +99,10 @@ Friend Module WallpaperRotator
             If AppContext.SiteData.ReadXMLValue("Name", AppContext.Sites.KeyValue("Name")) = False Then
 
                 AppContext.SiteData.AddXMLValue("Name", AppContext.Sites.KeyValue("Name"))
-                AppContext.SiteData.WriteXMLValue("ImageScale", AppContext.Settings.GetRegistryValue("ImageScale"))
-                AppContext.SiteData.WriteXMLValue("ShowTitleBars", AppContext.Settings.GetRegistryValue("ShowTitleBars"))
-                AppContext.SiteData.WriteXMLValue("Position", AppContext.Settings.GetRegistryValue("Position"))
-                AppContext.SiteData.WriteXMLValue("ImageSize", AppContext.Settings.GetRegistryValue("ImageSize"))
+                AppContext.SiteData.WriteXMLValue("ImageScale", AppContext.Settings.GetRegistryValue("Style"))
+                AppContext.SiteData.WriteXMLValue("ShowTitleBars", AppContext.Settings.GetRegistryValue("DrawBorder"))
+                AppContext.SiteData.WriteXMLValue("Position", AppContext.Settings.GetRegistryValue("Location"))
+                AppContext.SiteData.WriteXMLValue("ImageSize", AppContext.Settings.GetRegistryValue("Scale"))
                 AppContext.SiteData.WriteXMLValue("Active", "0")
                 AppContext.SiteData.WriteXML()
 
@@ -366,7 +366,7 @@ Friend Module WallpaperRotator
 
                 Dim Rechteck As Graphics = Graphics.FromImage(TitelBMP)
 
-                If CDbl(AppContext.Settings.GetRegistryValue("ColorBackground")) = 1 Then
+                If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
                     Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
                     Dim sColor As String
 
@@ -378,17 +378,17 @@ Friend Module WallpaperRotator
                     ' path instead of our own file.
                     If InStr(1, sColor.ToLower, "currentpic.bmp") = 0 Then
 
-                        AppContext.Settings.SetRegistryValue("OriginalBackground", sColor)
+                        AppContext.Settings.SetRegistryValue("StartingWallpaper", sColor)
 
                         Dim Backg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
-                        AppContext.Settings.SetRegistryValue("OriginalWallpaperStyle", CType(Backg.GetValue("WallpaperStyle"), String))
-                        AppContext.Settings.SetRegistryValue("OriginalWallpaperTiled", CType(Backg.GetValue("TileWallpaper"), String))
+                        AppContext.Settings.SetRegistryValue("StartingWallpaperStyle", CType(Backg.GetValue("WallpaperStyle"), String))
+                        AppContext.Settings.SetRegistryValue("StartingWallpaperTile", CType(Backg.GetValue("TileWallpaper"), String))
                         Backg.Close()
 
                         Call AppContext.Settings.SetRegistryValues()
 
                     Else
-                        sColor = AppContext.Settings.GetRegistryValue("OriginalBackground")
+                        sColor = AppContext.Settings.GetRegistryValue("StartingWallpaper")
                     End If
 
                     If IO.File.Exists(sColor) Then
@@ -475,7 +475,7 @@ Friend Module WallpaperRotator
             'Change Backgroundpath
             Dim Pathkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Colors", True)
 
-            If CDbl(AppContext.Settings.GetRegistryValue("ColorBackground")) = 1 Then
+            If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
                 Pathkey.SetValue("Background", "0")
             Else
                 'En save it in the Registry
@@ -502,7 +502,7 @@ Friend Module WallpaperRotator
     End Function
 
     ''' <summary>
-    ''' With ColorBackground 1 and a saved original file, this restores the original wallpaper with
+    ''' With PreserveWallpaper 1 and a saved original file, this restores the original wallpaper with
     ''' its saved style and tile values. Otherwise it reapplies currentpic.
     ''' </summary>
     Public Sub ApplyWallpaper()
@@ -510,14 +510,14 @@ Friend Module WallpaperRotator
         Dim Pathkey As Microsoft.Win32.RegistryKey
         Dim sColor As String
 
-        If CDbl(AppContext.Settings.GetRegistryValue("ColorBackground")) = 1 Then
+        If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
 
-            sColor = AppContext.Settings.GetRegistryValue("OriginalBackground")
+            sColor = AppContext.Settings.GetRegistryValue("StartingWallpaper")
 
             If IO.File.Exists(sColor) Then
                 Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
-                aKey.SetValue("TileWallpaper", AppContext.Settings.GetRegistryValue("OriginalWallpaperTiled"))
-                aKey.SetValue("WallpaperStyle", AppContext.Settings.GetRegistryValue("OriginalWallpaperStyle"))
+                aKey.SetValue("TileWallpaper", AppContext.Settings.GetRegistryValue("StartingWallpaperTile"))
+                aKey.SetValue("WallpaperStyle", AppContext.Settings.GetRegistryValue("StartingWallpaperStyle"))
                 aKey.Close()
 
                 Call SystemParametersInfo(20, 0, sColor, 3)
@@ -528,7 +528,7 @@ Friend Module WallpaperRotator
 
         Pathkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Colors", True)
 
-        If CDbl(AppContext.Settings.GetRegistryValue("ColorBackground")) = 1 Then
+        If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
             Pathkey.SetValue("Background", "0")
         Else
             'En save it in the Registry
@@ -573,7 +573,7 @@ Friend Module WallpaperRotator
 
         If Count <> 0 Then
 
-            If CDbl(AppContext.Settings.GetRegistryValue("SelectRandom")) = 1 Then
+            If CDbl(AppContext.Settings.GetRegistryValue("RandomComics")) = 1 Then
 
                 'Select a random element
 
@@ -593,7 +593,7 @@ Friend Module WallpaperRotator
 
             End If
 
-            If CDbl(AppContext.Settings.GetRegistryValue("SelectRandom")) = 0 Then
+            If CDbl(AppContext.Settings.GetRegistryValue("RandomComics")) = 0 Then
 
                 'increment position by 1
                 If (_currentWallpaper = String.Empty) Or (Position = 0) Then
