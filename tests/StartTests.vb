@@ -1,0 +1,78 @@
+Public Class StartTests
+
+    Private Function Listed() As String
+        Dim Items As New Collections.Generic.List(Of String)
+        For I As Integer = 0 To AppContext.MessageWin.LVNewsGroups.Items.Count - 1
+            Items.Add(AppContext.MessageWin.LVNewsGroups.Items(I) & "=" & AppContext.MessageWin.LVNewsGroups.GetItemChecked(I))
+        Next
+        Return String.Join(", ", Items)
+    End Function
+
+    <Fact>
+    Public Sub TheWindowListsTheSitesUnchecked()
+        Start()
+        AppContext.MessageWin.Show()
+        Assert.Equal("Daily Doodle=False, Cat Corner=False, Office Hours=False", Listed())
+        Assert.Equal(0, AppContext.MessageWin.LVNewsGroups.SelectedIndex)
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub NewSitesAreSeededFromTheSettingsAndStoredOnesKeepTheirValues()
+        Start()
+        IO.File.WriteAllText(Folder & MenusFile, "<Pages><Page><Name>Cat Corner</Name><ImageScale>Unmodified</ImageScale><Active>1</Active></Page></Pages>")
+        AppContext.Settings.SetRegistryValue("Style", "Resize")
+        AppContext.Settings.SetRegistryValue("DrawBorder", "No")
+        AppContext.Settings.SetRegistryValue("Location", "3")
+        AppContext.Settings.SetRegistryValue("Scale", "4")
+        AppContext.MessageWin.Show()
+        Assert.Equal("Daily Doodle=False, Cat Corner=True, Office Hours=False", Listed())
+        AppContext.MessageWin.Dispose()
+
+        Dim Stored As New XMLPages
+        Stored.OpenXMLFile(Folder & MenusFile)
+        Assert.Equal(3, Stored.NumberOfPages)
+        Assert.True(Stored.ExistsSite("Name", "Office Hours"))
+        Assert.Equal("Resize No 3 4 0", String.Join(" ", Stored.KeyValue("ImageScale"), Stored.KeyValue("ShowTitleBars"), Stored.KeyValue("Position"), Stored.KeyValue("ImageSize"), Stored.KeyValue("Active")))
+        Assert.True(Stored.ExistsSite("Name", "Cat Corner"))
+        Assert.Equal("Unmodified 1", Stored.KeyValue("ImageScale") & " " & Stored.KeyValue("Active"))
+    End Sub
+
+    <Fact>
+    Public Sub ASavedSettingIsReadBackFromTheFile()
+        Start()
+        AppContext.Settings.SetRegistryValue("Scale", "3")
+        AppContext.Settings.GetSettingsTable()(0).SetStartingWallpaperNull()
+        AppContext.Settings.SetRegistryValues()
+
+        Dim Saved As New Settings
+        Saved.ReadXml(Folder & SettingsFile)
+        Assert.Equal("3", Saved.GetRegistryValue("Scale"))
+        Assert.Equal("Resize", Saved.GetRegistryValue("Style"))
+        Assert.Equal(String.Empty, Saved.GetRegistryValue("StartingWallpaper"))
+    End Sub
+
+    <Fact>
+    Public Sub SiteDataIsWrittenAndReadAgain()
+        Start()
+        AppContext.SiteData.OpenXMLFile(Folder & MenusFile)
+        Assert.Equal(0, AppContext.SiteData.NumberOfPages)
+        AppContext.SiteData.AddXMLValue("Name", "One")
+        AppContext.SiteData.WriteXMLValue("Active", "1")
+        AppContext.SiteData.AddXMLValue("Name", "Two")
+        AppContext.SiteData.WriteXMLValue("Active", "0")
+        AppContext.SiteData.WriteXMLValue("Active", "1")
+        AppContext.SiteData.WriteXML()
+
+        Dim Read As New XMLPages
+        Read.MoveToPage(Folder & MenusFile)
+        Assert.Equal(2, Read.NumberOfPages)
+        Assert.Equal("One", Read.ReadXMLValue("Name"))
+        Read.MoveToTheNextPage()
+        Assert.Equal("Two 1", Read.KeyValue("Name") & " " & Read.KeyValue("Active"))
+        Assert.Equal(String.Empty, Read.KeyValue("Position"))
+        Assert.False(Read.ReadXMLValue("Name", "Three"))
+        Assert.Equal(String.Empty, Read.KeyValue("Name"))
+    End Sub
+
+End Class
