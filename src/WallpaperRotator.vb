@@ -197,8 +197,8 @@ Friend Module WallpaperRotator
 
     ''' <summary>
     ''' Downloads the site page and takes the picture link from the tag after the first "&lt;HR".
-    ''' With IsNeeded False the picture is stored per site and Adresse plus the file name is
-    ''' returned. With True it becomes currentpic.bmp and is set as wallpaper. Any markup not found
+    ''' With IsNeeded False the picture is stored per site and its path relative to the program's
+    ''' folder is returned. With True it becomes currentpic.bmp and is set as wallpaper. Any markup not found
     ''' gives an empty result.
     ''' </summary>
     Public Function PrepareWallpaper(ByVal Adresse As String, ByVal IsNeeded As Boolean) As String
@@ -233,7 +233,7 @@ Friend Module WallpaperRotator
 
         If Start = 0 Then Return (String.Empty)
 
-        Adr = Mid(Adr1, Start)
+        Adr = Mid(Adr1, Start + 5)
 
         ' Links without "http" are treated as relative and prefixed with the site's Path.
         If InStr(1, Adr, "http") = 0 Then Adr = AppContext.Sites.KeyValue("Path") & Adr
@@ -259,6 +259,7 @@ Friend Module WallpaperRotator
             IO.File.Delete("FilePath.Names" & HTMLFile)
         End If
 
+        IO.Directory.CreateDirectory("FilePath.Names")
         DownloadPage(Adr, "FilePath.Names" & HTMLFile)
 
         If Not (IsNeeded) Then
@@ -269,12 +270,13 @@ Friend Module WallpaperRotator
 
             ' Copy and delete failures are ignored, and the name is returned anyway.
             Try
+                IO.Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse)
                 IO.File.Copy("FilePath.Names" & HTMLFile, AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse & HTMLFile)
                 IO.File.Delete("FilePath.Names" & HTMLFile)
             Catch
             End Try
 
-            Return (Adresse & HTMLFile)
+            Return ("FilePath.Pictures" & Adresse & HTMLFile)
 
         Else
 
@@ -370,7 +372,7 @@ Friend Module WallpaperRotator
                     Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
                     Dim sColor As String
 
-                    sColor = CType(aKey.GetValue("Background"), String)
+                    sColor = CType(aKey.GetValue("Wallpaper"), String)
                     aKey.Close()
 
                     ' The user's own wallpaper and its style and tile values are saved only while

@@ -13,7 +13,9 @@ Friend Module Harness
         For Each File As String In New String() {MenusFile, HTMLMenusFile, "currentpic.bmp"}
             IO.File.Delete(Folder & File)
         Next
-        If IO.Directory.Exists("FilePath.Names") Then IO.Directory.Delete("FilePath.Names", True)
+        For Each Pictures As String In IO.Directory.GetDirectories(".", "FilePath.*")
+            IO.Directory.Delete(Pictures, True)
+        Next
         _currentWallpaper = String.Empty
         AppContext.Initialize()
         UseProxy(Web.Port)
