@@ -13,6 +13,7 @@ Public Class MainWindow
     Friend rbExternalBrowser As New RadioButton
     Friend rbIntegratedBrowser As New RadioButton
     Friend cbHideTitleBars As New CheckBox
+    Friend WithEvents UpdateTimer As New Timer With {.Interval = 3600000}
 
     Public Sub New()
         Text = msgTitle
@@ -29,6 +30,9 @@ Public Class MainWindow
         AddOption(Updates, rdUpdateNever, "Never", 20)
         AddOption(Updates, rdUpdateAtStart, "At start", 45)
         AddOption(Updates, rdUpdatePer1Hour, "Every hour", 70)
+        rdUpdateNever.Tag = "Never"
+        rdUpdateAtStart.Tag = "AtStart"
+        rdUpdatePer1Hour.Tag = "Per1Hour"
 
         Dim Browser As New GroupBox With {.Text = "Show pages in"}
         Browser.SetBounds(216, 146, 216, 75)
@@ -49,8 +53,55 @@ Public Class MainWindow
         Group.Controls.Add(Item)
     End Sub
 
+    ''' <summary>
+    ''' Lists the sites and checks the stored update choice, whose handler starts the timer.
+    ''' </summary>
     Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadWallpaperList()
+        For Each Choice As RadioButton In New RadioButton() {rdUpdateNever, rdUpdateAtStart, rdUpdatePer1Hour}
+            Choice.Checked = (Choice.Tag = AppContext.Settings.GetRegistryValue("TimeBetweenChanges"))
+        Next
+        If rdUpdateAtStart.Checked Then PickNextWallpaper()
+    End Sub
+
+    Private Sub MainWindow_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ApplyWallpaper()
+    End Sub
+
+    Private Sub LVNewsGroups_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles LVNewsGroups.ItemCheck
+        AppContext.SiteData.ReadXMLValue("Name", CStr(LVNewsGroups.Items(e.Index)))
+        AppContext.SiteData.WriteXMLValue("Active", If(e.NewValue = CheckState.Checked, "1", "0"))
+        AppContext.SiteData.WriteXML()
+    End Sub
+
+    Private Sub MCToolBar_ButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs) Handles MCToolBar.ButtonClick
+        Select Case e.Button.Tag
+            Case "View"
+                _currentWallpaper = CStr(LVNewsGroups.SelectedItem)
+                SetBusy(True)
+                PrepareWallpaper(_currentWallpaper, True)
+                SetBusy(False)
+            Case "Update"
+                PickNextWallpaper()
+            Case "UpdateAll"
+                ExportReport()
+        End Select
+    End Sub
+
+    Private Sub UpdateChoice_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdUpdateNever.CheckedChanged, rdUpdateAtStart.CheckedChanged, rdUpdatePer1Hour.CheckedChanged
+        If sender.Checked Then
+            AppContext.Settings.SetRegistryValue("TimeBetweenChanges", sender.Tag)
+            AppContext.Settings.SetRegistryValues()
+        End If
+        UpdateTimer.Enabled = rdUpdatePer1Hour.Checked
+    End Sub
+
+    Private Sub UpdateTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles UpdateTimer.Tick
+        If IsOnline() Then
+            PickNextWallpaper()
+        Else
+            ShowConnectionStatus()
+        End If
     End Sub
 
 End Class

@@ -1,0 +1,162 @@
+Public Class WindowTests
+
+    ''' <summary>
+    ''' Clicks a toolbar button as the window does when it is pressed.
+    ''' </summary>
+    Private Sub Click(ByVal Tag As String)
+        Dim Button As ToolBarButton = AppContext.MessageWin.MCToolBar.Buttons(FindButtonIndex(Tag))
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(AppContext.MessageWin.MCToolBar, New Object() {New ToolBarButtonClickEventArgs(Button)})
+    End Sub
+
+    Private Sub Restart()
+        AppContext.MessageWin.Dispose()
+        AppContext.Initialize()
+        UseProxy(Web.Port)
+        AppContext.MessageWin.Show()
+    End Sub
+
+    Private Sub StartChecking(ByVal ParamArray Items() As Integer)
+        Start()
+        AppContext.MessageWin.Show()
+        For Each Item As Integer In Items
+            AppContext.MessageWin.LVNewsGroups.SetItemChecked(Item, True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ChecksAreStoredAndSurviveARestart()
+        StartChecking(0, 1)
+        AppContext.MessageWin.LVNewsGroups.SetItemChecked(0, False)
+        Restart()
+        Assert.Equal(New Integer() {1}, AppContext.MessageWin.LVNewsGroups.CheckedIndices.Cast(Of Integer)())
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UpdateWalksTheActiveSitesInTurnAndWrapsAround()
+        StartChecking(0, 2)
+        Dim Shown As New Collections.Generic.List(Of String)
+        For Each Time As Integer In New Integer() {1, 2, 3}
+            IO.File.Delete(Folder & "currentpic.bmp")
+            Click("Update")
+            Assert.True(IO.File.Exists(Folder & "currentpic.bmp"))
+            Shown.Add(_currentWallpaper)
+        Next
+        Assert.Equal("Daily Doodle, Office Hours, Daily Doodle", String.Join(", ", Shown))
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub RandomUpdateNeverRepeatsTheCurrentSite()
+        StartChecking(1, 2)
+        AppContext.Settings.SetRegistryValue("RandomComics", "1")
+        Dim Previous As String = String.Empty
+        For Each Time As Integer In New Integer() {1, 2, 3, 4, 5, 6}
+            Click("Update")
+            Assert.Contains(_currentWallpaper, New String() {"Cat Corner", "Office Hours"})
+            Assert.NotEqual(Previous, _currentWallpaper)
+            Previous = _currentWallpaper
+        Next
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UpdateWithoutAnActiveSiteChangesNothing()
+        StartChecking()
+        Click("Update")
+        Assert.Equal(String.Empty, _currentWallpaper)
+        Assert.False(IO.File.Exists(Folder & "currentpic.bmp"))
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ViewShowsTheSelectedSite()
+        StartChecking()
+        AppContext.MessageWin.LVNewsGroups.SelectedIndex = 1
+        Click("View")
+        Assert.Equal("Cat Corner", _currentWallpaper)
+        Assert.True(IO.File.Exists(Folder & "currentpic.bmp"))
+        Assert.False(IsBusy)
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TheReportListsTheActiveSitesInNameOrderWithTheirPictures()
+        StartChecking(2, 1)
+        ' Mono 6.8 as Debian builds it finds xdg-open but runs nothing: opening the written report
+        ' throws Win32Exception here.
+        Dim Opening As Exception = Record.Exception(Sub() Click("UpdateAll"))
+        Assert.True(Opening Is Nothing OrElse TypeOf Opening.InnerException Is ComponentModel.Win32Exception)
+        Dim Report As String = IO.File.ReadAllText(Folder & HTMLMenusFile)
+        Dim Rows As Text.RegularExpressions.MatchCollection = Text.RegularExpressions.Regex.Matches(Report, "<TD>([^<]*)</TD><TD><A HREF=""([^""]*)""><IMG SRC=""([^""]*)"">")
+        Assert.Equal(2, Rows.Count)
+        Assert.Equal("Cat Corner http://www.example.com/comics/cats.html", Rows(0).Groups(2).Value & " " & Rows(0).Groups(1).Value)
+        Assert.Equal("Office Hours http://www.example.com/comics/office.html", Rows(1).Groups(2).Value & " " & Rows(1).Groups(1).Value)
+        For Each Row As Text.RegularExpressions.Match In Rows
+            Assert.True(IO.File.Exists(Folder & Row.Groups(3).Value), Row.Groups(3).Value)
+        Next
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub NoReportIsWrittenOffline()
+        StartChecking(0)
+        Dim Closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Closed.Start()
+        UseProxy(CType(Closed.LocalEndpoint, Net.IPEndPoint).Port)
+        Closed.Stop()
+        Click("UpdateAll")
+        Assert.False(IO.File.Exists(Folder & HTMLMenusFile))
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateChoiceIsKeptAndActedOnAtTheNextStart()
+        StartChecking(1)
+        AppContext.MessageWin.rdUpdatePer1Hour.Checked = True
+        Assert.True(AppContext.MessageWin.UpdateTimer.Enabled)
+        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(AppContext.MessageWin.UpdateTimer, New Object() {EventArgs.Empty})
+        Assert.Equal("Cat Corner", _currentWallpaper)
+
+        Restart()
+        Assert.True(AppContext.MessageWin.rdUpdatePer1Hour.Checked)
+        AppContext.MessageWin.rdUpdateAtStart.Checked = True
+        Assert.False(AppContext.MessageWin.UpdateTimer.Enabled)
+        _currentWallpaper = String.Empty
+        Restart()
+        Assert.True(AppContext.MessageWin.rdUpdateAtStart.Checked)
+        Assert.Equal("Cat Corner", _currentWallpaper)
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingPutsTheUsersWallpaperBack()
+        StartChecking()
+        IO.File.WriteAllText(Folder & "own.bmp", String.Empty)
+        AppContext.Settings.SetRegistryValue("PreserveWallpaper", "1")
+        AppContext.Settings.SetRegistryValue("StartingWallpaper", Folder & "own.bmp")
+        AppContext.Settings.SetRegistryValue("StartingWallpaperStyle", "2")
+        AppContext.Settings.SetRegistryValue("StartingWallpaperTile", "0")
+        Dim Desktop As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
+        Desktop.SetValue("WallpaperStyle", "0")
+        Desktop.SetValue("TileWallpaper", "1")
+        Desktop.Close()
+        AppContext.MessageWin.Close()
+        Desktop = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop")
+        Assert.Equal("2 0", Desktop.GetValue("WallpaperStyle") & " " & Desktop.GetValue("TileWallpaper"))
+        Desktop.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DownloadsThroughTheProxyCarryItsUserAndDecryptedPassword()
+        Start()
+        Dim Proxy As New WebServer.WebServer(Folder & "www", 0, "funny", "secret")
+        UseProxy(Proxy.Port)
+        AppContext.Settings.SetRegistryValue("ProxyUsername", "funny")
+        AppContext.Settings.SetRegistryValue("ProxyPassword", "em0sHvhJeHAwpyFETwt0Yg==")
+        Assert.True(IsOnline())
+        AppContext.Settings.SetRegistryValue("ProxyPassword", String.Empty)
+        Assert.False(IsOnline())
+    End Sub
+
+End Class
