@@ -198,8 +198,8 @@ Friend Module WallpaperRotator
     ''' <summary>
     ''' Downloads the site page and takes the picture link from the tag after the first "&lt;HR".
     ''' With IsNeeded False the picture is stored per site and its path relative to the program's
-    ''' folder is returned. With True it becomes currentpic.bmp and is set as wallpaper. Any markup not found
-    ''' gives an empty result.
+    ''' folder is returned. With True it becomes currentpic.bmp and is set as wallpaper. Any markup
+    ''' not found gives an empty result.
     ''' </summary>
     Public Function PrepareWallpaper(ByVal Adresse As String, ByVal IsNeeded As Boolean) As String
 
