@@ -54,7 +54,8 @@ Public Class MainWindow
     End Sub
 
     ''' <summary>
-    ''' Lists the sites and checks the stored update choice, whose handler starts the timer.
+    ''' Lists the sites and checks the stored update choice, whose handler starts the timer and
+    ''' saves only a choice that differs from the stored one.
     ''' </summary>
     Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadWallpaperList()
@@ -89,7 +90,7 @@ Public Class MainWindow
     End Sub
 
     Private Sub UpdateChoice_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdUpdateNever.CheckedChanged, rdUpdateAtStart.CheckedChanged, rdUpdatePer1Hour.CheckedChanged
-        If sender.Checked Then
+        If sender.Checked AndAlso sender.Tag <> AppContext.Settings.GetRegistryValue("TimeBetweenChanges") Then
             AppContext.Settings.SetRegistryValue("TimeBetweenChanges", sender.Tag)
             AppContext.Settings.SetRegistryValues()
         End If
