@@ -77,8 +77,9 @@ Public Class HttpRequest
             Response.Close()
             Report(DataSource.Received, Body.Length, Body.Length)
 
-            If TargetFile <> String.Empty Then IO.File.WriteAllBytes(TargetFile, Body.ToArray())
-            Content = Text.Encoding.Default.GetString(Body.ToArray())
+            Dim Data As Byte() = Body.ToArray()
+            If TargetFile <> String.Empty Then IO.File.WriteAllBytes(TargetFile, Data)
+            Content = Text.Encoding.Default.GetString(Data)
             Report(DataSource.Completed, Body.Length, Body.Length)
         Catch e As Net.WebException When e.Status = Net.WebExceptionStatus.RequestCanceled
             Report(DataSource.Aborted, 0, 0)

@@ -73,7 +73,8 @@ Public Class WebServer
         End If
 
         If Not Target.StartsWith("http://") Then Target = "http://" & Host & Target
-        Dim File As String = IO.Path.Combine(Folder, New Uri(Target).Host & Uri.UnescapeDataString(New Uri(Target).AbsolutePath))
+        Dim Address As New Uri(Target)
+        Dim File As String = IO.Path.Combine(Folder, Address.Host & Uri.UnescapeDataString(Address.AbsolutePath))
         If File.EndsWith("/") Then File = File & "index.html"
 
         If IO.File.Exists(File) Then
