@@ -28,8 +28,8 @@ Friend Module InternetHelper
     End Sub
 
     ''' <summary>
-    ''' Only Completed, Failed and Aborted set Result, and setting it ends the wait loop in
-    ''' DownloadPage.
+    ''' Only Completed, Failed and Aborted set Result and drop Downloader, which ends the wait loop
+    ''' in DownloadPage.
     ''' </summary>
     Public Sub HandleDownloadState(ByVal State As DataSource, ByVal Position As Long, ByVal Length As Long, ByVal ErrorCode As Integer)
 
@@ -52,8 +52,8 @@ Friend Module InternetHelper
 
     Public Function DownloadPage(ByVal Url As String, ByVal TargetFile As String) As String
 
-        ' An empty Result means the download is still running. Failures are marked "Error" and
-        ' turned back into an empty string afterwards.
+        ' The download runs while Downloader is set. Failures are marked "Error" and turned into an
+        ' empty string afterwards, as an empty body is.
         Result = String.Empty
         Downloader = New HttpRequest(Url)
         ApplyProxy()
@@ -73,7 +73,7 @@ Friend Module InternetHelper
             ' here.
             Do
                 Application.DoEvents()
-            Loop While Result = String.Empty
+            Loop While Downloader IsNot Nothing
 
             If Result = "Error" Then
                 Result = String.Empty

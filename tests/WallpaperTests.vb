@@ -40,7 +40,8 @@ Public Class WallpaperTests
     Public Sub APageWithoutTheLinkGivesNoPicture()
         StartWith("Unmodified", "7", "5", "0")
         IO.File.WriteAllText(Folder & "www/www.example.com/comics/nohref.html", "<HR><B>Today's strip</B><IMG SRC=img/cats.gif></BODY>")
-        For Each Page As String In New String() {"http://www.example.com/", "http://www.example.com/comics/nohref.html", "http://www.example.com/comics/missing.html"}
+        IO.File.WriteAllText(Folder & "www/www.example.com/comics/empty.html", String.Empty)
+        For Each Page As String In New String() {"http://www.example.com/", "http://www.example.com/comics/nohref.html", "http://www.example.com/comics/missing.html", "http://www.example.com/comics/empty.html"}
             AppContext.Sites.AddXMLValue("Name", Page)
             AppContext.Sites.WriteXMLValue("Content", Page)
             Assert.Equal(String.Empty, PrepareWallpaper(Page, True))
