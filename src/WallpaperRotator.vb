@@ -235,6 +235,9 @@ Friend Module WallpaperRotator
 
         Adr = Mid(Adr1, Start + 5)
 
+        ' A quoted link ends at its closing quote.
+        If Left(Adr, 1) = """" Or Left(Adr, 1) = "'" Then Adr = Split(Adr, Left(Adr, 1))(1)
+
         ' Links without "http" are treated as relative and prefixed with the site's Path.
         If InStr(1, Adr, "http") = 0 Then Adr = AppContext.Sites.KeyValue("Path") & Adr
 

@@ -31,6 +31,7 @@ Public Class WallpaperTests
         StartWith("Unmodified", "7", "5", "0")
         PrepareWallpaper("Daily Doodle", True)
         Assert.Equal("400x300 C83C3C", PixelsOfCurrentPicture(New Point(200, 150)))
+        ' Cat Corner's link is relative and quoted, with an attribute after it.
         PrepareWallpaper("Cat Corner", True)
         Assert.Equal("320x200 3CB450", PixelsOfCurrentPicture(New Point(160, 100)))
         AppContext.MessageWin.Dispose()
