@@ -80,8 +80,11 @@ Public Class MainWindow
             Case "View"
                 _currentWallpaper = CStr(LVNewsGroups.SelectedItem)
                 SetBusy(True)
-                PrepareWallpaper(_currentWallpaper, True)
-                SetBusy(False)
+                Try
+                    PrepareWallpaper(_currentWallpaper, True)
+                Finally
+                    SetBusy(False)
+                End Try
             Case "Update"
                 PickNextWallpaper()
             Case "UpdateAll"

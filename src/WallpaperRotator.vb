@@ -140,54 +140,55 @@ Friend Module WallpaperRotator
 
             SetBusy(True)
 
-            Menu = "<HTML><BODY><CENTER>"
-            Menu = Menu & "<TABLE CELLSPACING=0 CELLPADDING=3><COLGROUP><COL ALIGN=left NOWRAP> <COL ALIGN=center> <COL><TBODY>"
+            Try
+                Menu = "<HTML><BODY><CENTER>"
+                Menu = Menu & "<TABLE CELLSPACING=0 CELLPADDING=3><COLGROUP><COL ALIGN=left NOWRAP> <COL ALIGN=center> <COL><TBODY>"
 
-            Adressen = New Collections.ArrayList
+                Adressen = New Collections.ArrayList
 
-            AppContext.SiteData.MoveToPage()
+                AppContext.SiteData.MoveToPage()
 
-            For I = 0 To AppContext.SiteData.NumberOfPages - 1
+                For I = 0 To AppContext.SiteData.NumberOfPages - 1
 
-                If AppContext.SiteData.ReadXMLValue("Active") = "1" Then
+                    If AppContext.SiteData.ReadXMLValue("Active") = "1" Then
 
-                    CheckName = AppContext.SiteData.ReadXMLValue("Name")
+                        CheckName = AppContext.SiteData.ReadXMLValue("Name")
 
-                    Adressen.Add(CheckName)
+                        Adressen.Add(CheckName)
 
-                End If
-
-                AppContext.SiteData.MoveToTheNextPage()
-
-            Next I
-
-            ' Sorting the active names puts the report rows in alphabetical order, whatever the
-            ' stored order is.
-            Adressen.Sort()
-
-            For Each CheckName In Adressen
-                'Set the Registry on the Page where the value Name = Name_Freigeben
-                If AppContext.Sites.ExistsSite("Name", CheckName) Then
-                    ' With False the picture is only saved under the pictures folder, not set as
-                    ' wallpaper. An empty result leaves the site out of the report.
-                    FreigebenerName = PrepareWallpaper(CheckName, False)
-
-                    If FreigebenerName <> String.Empty Then
-                        Menu = Menu & "<TR><TD>" & AppContext.Sites.KeyValue("Content") & "</TD><TD><A HREF=""" & CheckName & """>"
-                        Menu = Menu & "<IMG SRC=""" & FreigebenerName & """></A></TD></TR>"
                     End If
-                End If
-            Next
 
-            Menu = Menu & "</TBODY></TABLE></CENTER></BODY></HTML>"
+                    AppContext.SiteData.MoveToTheNextPage()
 
-            ' CreateText overwrites any earlier report.
-            Dim oSave As IO.StreamWriter = IO.File.CreateText(AppDomain.CurrentDomain.BaseDirectory() & HTMLMenusFile)
+                Next I
 
-            oSave.WriteLine(Menu)
-            oSave.Close()
+                ' Sorting the active names puts the report rows in alphabetical order, whatever the
+                ' stored order is.
+                Adressen.Sort()
 
-            SetBusy(False)
+                For Each CheckName In Adressen
+                    'Set the Registry on the Page where the value Name = Name_Freigeben
+                    If AppContext.Sites.ExistsSite("Name", CheckName) Then
+                        ' With False the picture is only saved under the pictures folder, not set as
+                        ' wallpaper. An empty result leaves the site out of the report.
+                        FreigebenerName = PrepareWallpaper(CheckName, False)
+
+                        If FreigebenerName <> String.Empty Then
+                            Menu = Menu & "<TR><TD>" & AppContext.Sites.KeyValue("Content") & "</TD><TD><A HREF=""" & CheckName & """>"
+                            Menu = Menu & "<IMG SRC=""" & FreigebenerName & """></A></TD></TR>"
+                        End If
+                    End If
+                Next
+
+                Menu = Menu & "</TBODY></TABLE></CENTER></BODY></HTML>"
+
+                ' CreateText overwrites any earlier report.
+                Using oSave As IO.StreamWriter = IO.File.CreateText(AppDomain.CurrentDomain.BaseDirectory() & HTMLMenusFile)
+                    oSave.WriteLine(Menu)
+                End Using
+            Finally
+                SetBusy(False)
+            End Try
 
             System.Diagnostics.Process.Start(AppDomain.CurrentDomain.BaseDirectory & HTMLMenusFile)
 
@@ -619,11 +620,13 @@ Friend Module WallpaperRotator
             'Set the state of the wallpaper to disabled
             SetBusy(True)
 
-            'Show this Picture
-            PrepareWallpaper(_currentWallpaper, True)
-
-            'Enable the system again
-            SetBusy(False)
+            Try
+                'Show this Picture
+                PrepareWallpaper(_currentWallpaper, True)
+            Finally
+                'Enable the system again
+                SetBusy(False)
+            End Try
 
         End If
 

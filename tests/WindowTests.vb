@@ -99,6 +99,26 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub AFailedPictureOrReportLeavesTheWindowUsable()
+        StartChecking(1)
+        IO.File.WriteAllText(Folder & "www/www.example.com/comics/broken.html", "<HR><B>Today's strip</B><A href=img/missing.png></A>")
+        AppContext.Sites.ExistsSite("Name", "Cat Corner")
+        AppContext.Sites.WriteXMLValue("Content", "http://www.example.com/comics/broken.html")
+        AppContext.MessageWin.LVNewsGroups.SelectedIndex = 1
+        For Each Tag As String In New String() {"Update", "View"}
+            Assert.NotNull(Record.Exception(Sub() Click(Tag)))
+            Assert.False(IsBusy, Tag)
+        Next
+        IO.Directory.CreateDirectory(Folder & HTMLMenusFile)
+        Dim Writing As Exception = Record.Exception(Sub() Click("UpdateAll"))
+        IO.Directory.Delete(Folder & HTMLMenusFile)
+        Assert.NotNull(Writing)
+        Assert.False(IsBusy)
+        Assert.True(AppContext.MessageWin.rdUpdateNever.Enabled)
+        AppContext.MessageWin.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub NoReportIsWrittenOffline()
         StartChecking(0)
         Dim Closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
