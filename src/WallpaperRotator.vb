@@ -543,7 +543,7 @@ Friend Module WallpaperRotator
         'Close this key
         Pathkey.Close()
 
-        Call SystemParametersInfo(20, 0, "CurrentPic.Bmp", 3)
+        Call SystemParametersInfo(20, 0, AppDomain.CurrentDomain.BaseDirectory & "currentpic.bmp", 3)
 
     End Sub
 

@@ -4,9 +4,18 @@
 #include <ifaddrs.h>
 #include <net/if.h>
 
-/* Sets nothing: prints the action and the path (20 sets the desktop wallpaper). */
-int SystemParametersInfoA(int action, int param, const char *path, int winini)
+/* The desktop's wallpaper: 20 (SPI_SETDESKWALLPAPER) keeps the path and prints it, 115
+   (SPI_GETDESKWALLPAPER) copies it into path, a buffer of param characters. */
+static char wallpaper[1024];
+
+int SystemParametersInfoA(int action, int param, char *path, int winini)
 {
+    if (action == 115) {
+        snprintf(path, param, "%s", wallpaper);
+        return 1;
+    }
+    if (action == 20)
+        snprintf(wallpaper, sizeof wallpaper, "%s", path ? path : "");
     printf("SystemParametersInfoA %d %s\n", action, path ? path : "");
     fflush(stdout);
     return 1;

@@ -1,5 +1,16 @@
 Public Class WindowTests
 
+    Private Declare Function SystemParametersInfo Lib "user32" Alias "SystemParametersInfoA" (ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
+
+    ''' <summary>
+    ''' The desktop's wallpaper, as SPI_GETDESKWALLPAPER gives it.
+    ''' </summary>
+    Private Function DesktopWallpaper() As String
+        Dim Path As String = Space(260)
+        SystemParametersInfo(115, 260, Path, 0)
+        Return Path.Split(Chr(0))(0)
+    End Function
+
     ''' <summary>
     ''' Clicks a toolbar button as the window does when it is pressed.
     ''' </summary>
@@ -165,6 +176,14 @@ Public Class WindowTests
         Desktop = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop")
         Assert.Equal("2 0", Desktop.GetValue("WallpaperStyle") & " " & Desktop.GetValue("TileWallpaper"))
         Desktop.Close()
+        Assert.Equal(Folder & "own.bmp", DesktopWallpaper())
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithoutTheUsersWallpaperReappliesThePictureInTheProgramsFolder()
+        StartChecking()
+        AppContext.MessageWin.Close()
+        Assert.Equal(Folder & "currentpic.bmp", DesktopWallpaper())
     End Sub
 
     <Fact>
