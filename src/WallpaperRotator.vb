@@ -453,6 +453,7 @@ Friend Module WallpaperRotator
                 Dim Bitmapper As New Bitmap("FilePath.Names" & HTMLFile)
 
                 Bitmapper.Save(AppDomain.CurrentDomain.BaseDirectory & "currentpic.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                Bitmapper.Dispose()
 
             End If
 
