@@ -330,14 +330,16 @@ Friend Module WallpaperRotator
                 If PlatformInfo.HasXPStyle() Then
 
                     Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Plus!\Themes", True)
-                    Dim sColor As String
+                    Dim sColor As String = Nothing
 
-                    sColor = CType(key.GetValue("(current)"), String)
-                    key.Close()
+                    If key IsNot Nothing Then
+                        sColor = CType(key.GetValue("(current)"), String)
+                        key.Close()
+                    End If
 
-                    ' This is the fallback when the theme value is missing. It goes through the
-                    ' same parsing below.
-                    If sColor Is Nothing Then sColor = "666642 666642 873915 687614 DOMO, TrioFile"
+                    ' This is the fallback, the default desktop colour, when the theme key or value
+                    ' is missing. It goes through the same parsing below.
+                    If sColor Is Nothing Then sColor = "58 110 165"
 
                     Teil1 = InStr(1, sColor, " ")
                     Teil2 = InStr(Teil1 + 1, sColor, " ")
