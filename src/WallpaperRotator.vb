@@ -41,6 +41,7 @@ Friend Module WallpaperRotator
             AppContext.MessageWin.Cursor = Cursors.WaitCursor
             bEnabledValue = False
         Else
+            AppContext.MessageWin.pbLoading.Enabled = False
             AppContext.MessageWin.Cursor = Cursors.Arrow
             bEnabledValue = True
         End If
@@ -79,6 +80,7 @@ Friend Module WallpaperRotator
         Else
             MsgBox(MenusGesetzt, MsgBoxStyle.Critical, msgTitle)
             Application.Exit()
+            Exit Sub
         End If
 
         AppContext.SiteData.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & MenusFile)
@@ -403,6 +405,7 @@ Friend Module WallpaperRotator
                         'Draw the Original Background
                         Dim Original As New Bitmap(sColor)
                         Rechteck.DrawImage(Original, 0, 0, TitelBMP.Width, TitelBMP.Height)
+                        Original.Dispose()
                     Else
                         Rechteck.FillRectangle(Rahmen, 0, 0, TitelBMP.Width, TitelBMP.Height)
                     End If
