@@ -31,7 +31,7 @@ Friend Module InternetHelper
     ''' Only Completed, Failed and Aborted set Result and drop Downloader, which ends the wait loop
     ''' in DownloadPage.
     ''' </summary>
-    Public Sub HandleDownloadState(ByVal State As DataSource, ByVal Position As Long, ByVal Length As Long, ByVal ErrorCode As Integer)
+    Public Sub HandleDownloadState(ByVal State As DataSource, ByVal Position As Long, ByVal Length As Long, ByVal Percentage As Integer)
 
         Select Case State
             Case DataSource.None, DataSource.Connecting, DataSource.Receiving, DataSource.Received
