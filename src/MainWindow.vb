@@ -70,7 +70,7 @@ Public Class MainWindow
     End Sub
 
     Private Sub LVNewsGroups_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles LVNewsGroups.ItemCheck
-        AppContext.SiteData.ReadXMLValue("Name", CStr(LVNewsGroups.Items(e.Index)))
+        AppContext.SiteData.ExistsSite("Name", CStr(LVNewsGroups.Items(e.Index)))
         AppContext.SiteData.WriteXMLValue("Active", If(e.NewValue = CheckState.Checked, "1", "0"))
         AppContext.SiteData.WriteXML()
     End Sub

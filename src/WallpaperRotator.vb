@@ -76,7 +76,7 @@ Friend Module WallpaperRotator
 
         If IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & ConfigFile) Then
 
-            AppContext.Sites.MoveToPage(AppDomain.CurrentDomain.BaseDirectory & ConfigFile)
+            AppContext.Sites.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & ConfigFile)
         Else
             MsgBox(MenusGesetzt, MsgBoxStyle.Critical, msgTitle)
             Application.Exit()
@@ -90,7 +90,7 @@ Friend Module WallpaperRotator
 
         ' SiteData is walked one page per pass, so the cursor must be reset here and advanced
         ' exactly once at the end of each pass.
-        AppContext.Sites.MoveTotheFirstPage()
+        AppContext.Sites.MoveToTheFirstPage()
 
         Dim I As Integer
 
@@ -98,9 +98,9 @@ Friend Module WallpaperRotator
 
             ' A site with no stored entry gets one seeded from the global settings and marked
             ' inactive. The list's check state always mirrors the stored Active value.
-            If AppContext.SiteData.ReadXMLValue("Name", AppContext.Sites.KeyValue("Name")) = False Then
+            If AppContext.SiteData.ExistsSite("Name", AppContext.Sites.ReadXMLValue("Name")) = False Then
 
-                AppContext.SiteData.AddXMLValue("Name", AppContext.Sites.KeyValue("Name"))
+                AppContext.SiteData.AddXMLValue("Name", AppContext.Sites.ReadXMLValue("Name"))
                 AppContext.SiteData.WriteXMLValue("ImageScale", AppContext.Settings.GetRegistryValue("Style"))
                 AppContext.SiteData.WriteXMLValue("ShowTitleBars", AppContext.Settings.GetRegistryValue("DrawBorder"))
                 AppContext.SiteData.WriteXMLValue("Position", AppContext.Settings.GetRegistryValue("Location"))
@@ -108,13 +108,13 @@ Friend Module WallpaperRotator
                 AppContext.SiteData.WriteXMLValue("Active", "0")
                 AppContext.SiteData.WriteXML()
 
-                AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.KeyValue("Name"), False)
+                AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
             Else
                 'Check if the Site is active: active = checked, inactive = unchecked
                 If AppContext.SiteData.ReadXMLValue("Active") = "0" Then
-                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.KeyValue("Name"), False)
+                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
                 Else
-                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.KeyValue("Name"), True)
+                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), True)
                 End If
             End If
             AppContext.Sites.MoveToTheNextPage()
@@ -148,7 +148,7 @@ Friend Module WallpaperRotator
 
                 Adressen = New Collections.ArrayList
 
-                AppContext.SiteData.MoveToPage()
+                AppContext.SiteData.MoveToTheFirstPage()
 
                 For I = 0 To AppContext.SiteData.NumberOfPages - 1
 
@@ -176,7 +176,7 @@ Friend Module WallpaperRotator
                         FreigebenerName = PrepareWallpaper(CheckName, False)
 
                         If FreigebenerName <> String.Empty Then
-                            Menu = Menu & "<TR><TD>" & AppContext.Sites.KeyValue("Content") & "</TD><TD><A HREF=""" & CheckName & """>"
+                            Menu = Menu & "<TR><TD>" & AppContext.Sites.ReadXMLValue("Content") & "</TD><TD><A HREF=""" & CheckName & """>"
                             Menu = Menu & "<IMG SRC=""" & FreigebenerName & """></A></TD></TR>"
                         End If
                     End If
@@ -215,9 +215,9 @@ Friend Module WallpaperRotator
         ' Adresse.
         AppContext.Sites.ExistsSite("Name", Adresse)
 
-        AppContext.SiteData.ReadXMLValue("Name", Adresse)
+        AppContext.SiteData.ExistsSite("Name", Adresse)
 
-        Teile = DownloadPage(AppContext.Sites.KeyValue("Content"), String.Empty)
+        Teile = DownloadPage(AppContext.Sites.ReadXMLValue("Content"), String.Empty)
         Start = InStr(1, Teile, "<HR", CompareMethod.Binary)
 
         If Start = 0 Then Return (String.Empty)
@@ -242,7 +242,7 @@ Friend Module WallpaperRotator
         If Left(Adr, 1) = """" Or Left(Adr, 1) = "'" Then Adr = Split(Adr, Left(Adr, 1))(1)
 
         ' Links without "http" are treated as relative and prefixed with the site's Path.
-        If InStr(1, Adr, "http") = 0 Then Adr = AppContext.Sites.KeyValue("Path") & Adr
+        If InStr(1, Adr, "http") = 0 Then Adr = AppContext.Sites.ReadXMLValue("Path") & Adr
 
         Start = InStrRev(Adr, "/")
 
@@ -565,7 +565,7 @@ Friend Module WallpaperRotator
 
         For Zaehler = 0 To AppContext.MessageWin.LVNewsGroups.Items.Count - 1
 
-            AppContext.SiteData.ReadXMLValue("Name", CStr(AppContext.MessageWin.LVNewsGroups.Items(Zaehler)))
+            AppContext.SiteData.ExistsSite("Name", CStr(AppContext.MessageWin.LVNewsGroups.Items(Zaehler)))
 
             If AppContext.SiteData.ReadXMLValue("Active") = "1" Then
 

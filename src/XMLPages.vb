@@ -31,15 +31,7 @@ Public Class XMLPages
         Current = 0
     End Sub
 
-    Public Sub MoveToPage(ByVal File As String)
-        OpenXMLFile(File)
-    End Sub
-
-    Public Sub MoveToPage()
-        Current = 0
-    End Sub
-
-    Public Sub MoveTotheFirstPage()
+    Public Sub MoveToTheFirstPage()
         Current = 0
     End Sub
 
@@ -62,15 +54,11 @@ Public Class XMLPages
     ''' <summary>
     ''' The current page's value of Key, or "" when it has none or there is no current page.
     ''' </summary>
-    Public Function KeyValue(ByVal Key As String) As String
+    Public Function ReadXMLValue(ByVal Key As String) As String
         If Current >= NumberOfPages Then Return String.Empty
         Dim Value As Xml.XmlElement = Pages(Current)(Key)
         If Value Is Nothing Then Return String.Empty
         Return Value.InnerText
-    End Function
-
-    Public Function ReadXMLValue(ByVal Key As String) As String
-        Return KeyValue(Key)
     End Function
 
     ''' <summary>
@@ -78,13 +66,9 @@ Public Class XMLPages
     ''' </summary>
     Public Function ExistsSite(ByVal Key As String, ByVal Value As String) As Boolean
         For Current = 0 To NumberOfPages - 1
-            If KeyValue(Key) = Value Then Return True
+            If ReadXMLValue(Key) = Value Then Return True
         Next
         Return False
-    End Function
-
-    Public Function ReadXMLValue(ByVal Key As String, ByVal Value As String) As Boolean
-        Return ExistsSite(Key, Value)
     End Function
 
     ''' <summary>

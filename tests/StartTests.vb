@@ -33,9 +33,9 @@ Public Class StartTests
         Stored.OpenXMLFile(Folder & MenusFile)
         Assert.Equal(3, Stored.NumberOfPages)
         Assert.True(Stored.ExistsSite("Name", "Office Hours"))
-        Assert.Equal("Resize No 3 4 0", String.Join(" ", Stored.KeyValue("ImageScale"), Stored.KeyValue("ShowTitleBars"), Stored.KeyValue("Position"), Stored.KeyValue("ImageSize"), Stored.KeyValue("Active")))
+        Assert.Equal("Resize No 3 4 0", String.Join(" ", Stored.ReadXMLValue("ImageScale"), Stored.ReadXMLValue("ShowTitleBars"), Stored.ReadXMLValue("Position"), Stored.ReadXMLValue("ImageSize"), Stored.ReadXMLValue("Active")))
         Assert.True(Stored.ExistsSite("Name", "Cat Corner"))
-        Assert.Equal("Unmodified 1", Stored.KeyValue("ImageScale") & " " & Stored.KeyValue("Active"))
+        Assert.Equal("Unmodified 1", Stored.ReadXMLValue("ImageScale") & " " & Stored.ReadXMLValue("Active"))
     End Sub
 
     <Fact>
@@ -65,14 +65,14 @@ Public Class StartTests
         AppContext.SiteData.WriteXML()
 
         Dim Read As New XMLPages
-        Read.MoveToPage(Folder & MenusFile)
+        Read.OpenXMLFile(Folder & MenusFile)
         Assert.Equal(2, Read.NumberOfPages)
         Assert.Equal("One", Read.ReadXMLValue("Name"))
         Read.MoveToTheNextPage()
-        Assert.Equal("Two 1", Read.KeyValue("Name") & " " & Read.KeyValue("Active"))
-        Assert.Equal(String.Empty, Read.KeyValue("Position"))
-        Assert.False(Read.ReadXMLValue("Name", "Three"))
-        Assert.Equal(String.Empty, Read.KeyValue("Name"))
+        Assert.Equal("Two 1", Read.ReadXMLValue("Name") & " " & Read.ReadXMLValue("Active"))
+        Assert.Equal(String.Empty, Read.ReadXMLValue("Position"))
+        Assert.False(Read.ExistsSite("Name", "Three"))
+        Assert.Equal(String.Empty, Read.ReadXMLValue("Name"))
     End Sub
 
 End Class
