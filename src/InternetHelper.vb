@@ -91,16 +91,16 @@ Friend Module InternetHelper
 
     Private Sub ApplyProxy()
 
-        If AppContext.Settings.GetRegistryValue("UseProxyServer") = "Yes" Then
+        If AppContext.Settings.GetValue("UseProxyServer") = "Yes" Then
 
-            Downloader.GetRequest().Proxy = New System.Net.WebProxy(AppContext.Settings.GetRegistryValue("ProxyAddress"), CInt(AppContext.Settings.GetRegistryValue("ProxyPort")))
+            Downloader.GetRequest().Proxy = New System.Net.WebProxy(AppContext.Settings.GetValue("ProxyAddress"), CInt(AppContext.Settings.GetValue("ProxyPort")))
 
-            If AppContext.Settings.GetRegistryValue("ProxyDomain") <> String.Empty Then
+            If AppContext.Settings.GetValue("ProxyDomain") <> String.Empty Then
                 ' The stored proxy password is decrypted only when the credential is built. The
                 ' domain is passed only when one is set.
-                Downloader.GetRequest().Proxy.Credentials = New System.Net.NetworkCredential(AppContext.Settings.GetRegistryValue("ProxyUsername"), AppContext.Crypto.Decrypt(AppContext.Settings.GetRegistryValue("ProxyPassword")), AppContext.Settings.GetRegistryValue("ProxyDomain"))
+                Downloader.GetRequest().Proxy.Credentials = New System.Net.NetworkCredential(AppContext.Settings.GetValue("ProxyUsername"), AppContext.Crypto.Decrypt(AppContext.Settings.GetValue("ProxyPassword")), AppContext.Settings.GetValue("ProxyDomain"))
             Else
-                Downloader.GetRequest().Proxy.Credentials = New System.Net.NetworkCredential(AppContext.Settings.GetRegistryValue("ProxyUsername"), AppContext.Crypto.Decrypt(AppContext.Settings.GetRegistryValue("ProxyPassword")))
+                Downloader.GetRequest().Proxy.Credentials = New System.Net.NetworkCredential(AppContext.Settings.GetValue("ProxyUsername"), AppContext.Crypto.Decrypt(AppContext.Settings.GetValue("ProxyPassword")))
             End If
 
         End If

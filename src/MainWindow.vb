@@ -60,7 +60,7 @@ Public Class MainWindow
     Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadWallpaperList()
         For Each Choice As RadioButton In New RadioButton() {rdUpdateNever, rdUpdateAtStart, rdUpdatePer1Hour}
-            Choice.Checked = (Choice.Tag = AppContext.Settings.GetRegistryValue("TimeBetweenChanges"))
+            Choice.Checked = (Choice.Tag = AppContext.Settings.GetValue("TimeBetweenChanges"))
         Next
         If rdUpdateAtStart.Checked Then PickNextWallpaper()
     End Sub
@@ -93,9 +93,9 @@ Public Class MainWindow
     End Sub
 
     Private Sub UpdateChoice_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdUpdateNever.CheckedChanged, rdUpdateAtStart.CheckedChanged, rdUpdatePer1Hour.CheckedChanged
-        If sender.Checked AndAlso sender.Tag <> AppContext.Settings.GetRegistryValue("TimeBetweenChanges") Then
-            AppContext.Settings.SetRegistryValue("TimeBetweenChanges", sender.Tag)
-            AppContext.Settings.SetRegistryValues()
+        If sender.Checked AndAlso sender.Tag <> AppContext.Settings.GetValue("TimeBetweenChanges") Then
+            AppContext.Settings.SetValue("TimeBetweenChanges", sender.Tag)
+            AppContext.Settings.Save()
         End If
         UpdateTimer.Enabled = rdUpdatePer1Hour.Checked
     End Sub

@@ -4,17 +4,17 @@
 ''' </summary>
 Partial Class Settings
 
-    Public Function GetRegistryValue(ByVal Name As String) As String
+    Public Function GetValue(ByVal Name As String) As String
         Dim Row As SettingsDatasetRow = GetSettingsTable().Rows(0)
         If Row.IsNull(Name) Then Return String.Empty
         Return CStr(Row(Name))
     End Function
 
-    Public Sub SetRegistryValue(ByVal Name As String, ByVal Value As String)
+    Public Sub SetValue(ByVal Name As String, ByVal Value As String)
         GetSettingsTable().Rows(0)(Name) = Value
     End Sub
 
-    Public Sub SetRegistryValues()
+    Public Sub Save()
         WriteXml(AppDomain.CurrentDomain.BaseDirectory & SettingsFile)
     End Sub
 

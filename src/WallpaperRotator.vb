@@ -101,10 +101,10 @@ Friend Module WallpaperRotator
             If AppContext.SiteData.ExistsSite("Name", AppContext.Sites.ReadXMLValue("Name")) = False Then
 
                 AppContext.SiteData.AddXMLValue("Name", AppContext.Sites.ReadXMLValue("Name"))
-                AppContext.SiteData.WriteXMLValue("ImageScale", AppContext.Settings.GetRegistryValue("Style"))
-                AppContext.SiteData.WriteXMLValue("ShowTitleBars", AppContext.Settings.GetRegistryValue("DrawBorder"))
-                AppContext.SiteData.WriteXMLValue("Position", AppContext.Settings.GetRegistryValue("Location"))
-                AppContext.SiteData.WriteXMLValue("ImageSize", AppContext.Settings.GetRegistryValue("Scale"))
+                AppContext.SiteData.WriteXMLValue("ImageScale", AppContext.Settings.GetValue("Style"))
+                AppContext.SiteData.WriteXMLValue("ShowTitleBars", AppContext.Settings.GetValue("DrawBorder"))
+                AppContext.SiteData.WriteXMLValue("Position", AppContext.Settings.GetValue("Location"))
+                AppContext.SiteData.WriteXMLValue("ImageSize", AppContext.Settings.GetValue("Scale"))
                 AppContext.SiteData.WriteXMLValue("Active", "0")
                 AppContext.SiteData.WriteXML()
 
@@ -376,7 +376,7 @@ Friend Module WallpaperRotator
 
                 Dim Rechteck As Graphics = Graphics.FromImage(TitelBMP)
 
-                If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
+                If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
                     Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
                     Dim sColor As String
 
@@ -388,17 +388,17 @@ Friend Module WallpaperRotator
                     ' path instead of our own file.
                     If InStr(1, sColor.ToLower, "currentpic.bmp") = 0 Then
 
-                        AppContext.Settings.SetRegistryValue("StartingWallpaper", sColor)
+                        AppContext.Settings.SetValue("StartingWallpaper", sColor)
 
                         Dim Backg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
-                        AppContext.Settings.SetRegistryValue("StartingWallpaperStyle", CType(Backg.GetValue("WallpaperStyle"), String))
-                        AppContext.Settings.SetRegistryValue("StartingWallpaperTile", CType(Backg.GetValue("TileWallpaper"), String))
+                        AppContext.Settings.SetValue("StartingWallpaperStyle", CType(Backg.GetValue("WallpaperStyle"), String))
+                        AppContext.Settings.SetValue("StartingWallpaperTile", CType(Backg.GetValue("TileWallpaper"), String))
                         Backg.Close()
 
-                        Call AppContext.Settings.SetRegistryValues()
+                        Call AppContext.Settings.Save()
 
                     Else
-                        sColor = AppContext.Settings.GetRegistryValue("StartingWallpaper")
+                        sColor = AppContext.Settings.GetValue("StartingWallpaper")
                     End If
 
                     If IO.File.Exists(sColor) Then
@@ -487,7 +487,7 @@ Friend Module WallpaperRotator
             'Change Backgroundpath
             Dim Pathkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Colors", True)
 
-            If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
+            If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
                 Pathkey.SetValue("Background", "0")
             Else
                 'En save it in the Registry
@@ -522,14 +522,14 @@ Friend Module WallpaperRotator
         Dim Pathkey As Microsoft.Win32.RegistryKey
         Dim sColor As String
 
-        If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
+        If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
 
-            sColor = AppContext.Settings.GetRegistryValue("StartingWallpaper")
+            sColor = AppContext.Settings.GetValue("StartingWallpaper")
 
             If IO.File.Exists(sColor) Then
                 Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
-                aKey.SetValue("TileWallpaper", AppContext.Settings.GetRegistryValue("StartingWallpaperTile"))
-                aKey.SetValue("WallpaperStyle", AppContext.Settings.GetRegistryValue("StartingWallpaperStyle"))
+                aKey.SetValue("TileWallpaper", AppContext.Settings.GetValue("StartingWallpaperTile"))
+                aKey.SetValue("WallpaperStyle", AppContext.Settings.GetValue("StartingWallpaperStyle"))
                 aKey.Close()
 
                 Call SystemParametersInfo(20, 0, sColor, 3)
@@ -540,7 +540,7 @@ Friend Module WallpaperRotator
 
         Pathkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Colors", True)
 
-        If CDbl(AppContext.Settings.GetRegistryValue("PreserveWallpaper")) = 1 Then
+        If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
             Pathkey.SetValue("Background", "0")
         Else
             'En save it in the Registry
@@ -585,7 +585,7 @@ Friend Module WallpaperRotator
 
         If Count <> 0 Then
 
-            If CDbl(AppContext.Settings.GetRegistryValue("RandomComics")) = 1 Then
+            If CDbl(AppContext.Settings.GetValue("RandomComics")) = 1 Then
 
                 'Select a random element
 
@@ -605,7 +605,7 @@ Friend Module WallpaperRotator
 
             End If
 
-            If CDbl(AppContext.Settings.GetRegistryValue("RandomComics")) = 0 Then
+            If CDbl(AppContext.Settings.GetValue("RandomComics")) = 0 Then
 
                 'increment position by 1
                 If (_currentWallpaper = String.Empty) Or (Position = 0) Then

@@ -22,9 +22,9 @@ Friend Module Harness
     End Sub
 
     Public Sub UseProxy(ByVal Port As Integer)
-        AppContext.Settings.SetRegistryValue("UseProxyServer", "Yes")
-        AppContext.Settings.SetRegistryValue("ProxyAddress", "127.0.0.1")
-        AppContext.Settings.SetRegistryValue("ProxyPort", CStr(Port))
+        AppContext.Settings.SetValue("UseProxyServer", "Yes")
+        AppContext.Settings.SetValue("ProxyAddress", "127.0.0.1")
+        AppContext.Settings.SetValue("ProxyPort", CStr(Port))
     End Sub
 
 End Module

@@ -21,10 +21,10 @@ Public Class StartTests
     Public Sub NewSitesAreSeededFromTheSettingsAndStoredOnesKeepTheirValues()
         Start()
         IO.File.WriteAllText(Folder & MenusFile, "<Pages><Page><Name>Cat Corner</Name><ImageScale>Unmodified</ImageScale><Active>1</Active></Page></Pages>")
-        AppContext.Settings.SetRegistryValue("Style", "Resize")
-        AppContext.Settings.SetRegistryValue("DrawBorder", "No")
-        AppContext.Settings.SetRegistryValue("Location", "3")
-        AppContext.Settings.SetRegistryValue("Scale", "4")
+        AppContext.Settings.SetValue("Style", "Resize")
+        AppContext.Settings.SetValue("DrawBorder", "No")
+        AppContext.Settings.SetValue("Location", "3")
+        AppContext.Settings.SetValue("Scale", "4")
         AppContext.MessageWin.Show()
         Assert.Equal("Daily Doodle=False, Cat Corner=True, Office Hours=False", Listed())
         AppContext.MessageWin.Dispose()
@@ -41,15 +41,15 @@ Public Class StartTests
     <Fact>
     Public Sub ASavedSettingIsReadBackFromTheFile()
         Start()
-        AppContext.Settings.SetRegistryValue("Scale", "3")
+        AppContext.Settings.SetValue("Scale", "3")
         AppContext.Settings.GetSettingsTable()(0).SetStartingWallpaperNull()
-        AppContext.Settings.SetRegistryValues()
+        AppContext.Settings.Save()
 
         Dim Saved As New Settings
         Saved.ReadXml(Folder & SettingsFile)
-        Assert.Equal("3", Saved.GetRegistryValue("Scale"))
-        Assert.Equal("Resize", Saved.GetRegistryValue("Style"))
-        Assert.Equal(String.Empty, Saved.GetRegistryValue("StartingWallpaper"))
+        Assert.Equal("3", Saved.GetValue("Scale"))
+        Assert.Equal("Resize", Saved.GetValue("Style"))
+        Assert.Equal(String.Empty, Saved.GetValue("StartingWallpaper"))
     End Sub
 
     <Fact>

@@ -7,11 +7,11 @@ Public Class WallpaperTests
     ''' </summary>
     Private Sub StartWith(ByVal Style As String, ByVal Scale As String, ByVal Location As String, ByVal PreserveWallpaper As String)
         Start()
-        AppContext.Settings.SetRegistryValue("Style", Style)
-        AppContext.Settings.SetRegistryValue("Scale", Scale)
-        AppContext.Settings.SetRegistryValue("Location", Location)
-        AppContext.Settings.SetRegistryValue("DrawBorder", "No")
-        AppContext.Settings.SetRegistryValue("PreserveWallpaper", PreserveWallpaper)
+        AppContext.Settings.SetValue("Style", Style)
+        AppContext.Settings.SetValue("Scale", Scale)
+        AppContext.Settings.SetValue("Location", Location)
+        AppContext.Settings.SetValue("DrawBorder", "No")
+        AppContext.Settings.SetValue("PreserveWallpaper", PreserveWallpaper)
         AppContext.MessageWin.Show()
     End Sub
 
@@ -80,7 +80,7 @@ Public Class WallpaperTests
 
         Dim Saved As New Settings
         Saved.ReadXml(Folder & SettingsFile)
-        Assert.Equal(Folder & "own.png 2 0", Saved.GetRegistryValue("StartingWallpaper") & " " & Saved.GetRegistryValue("StartingWallpaperStyle") & " " & Saved.GetRegistryValue("StartingWallpaperTile"))
+        Assert.Equal(Folder & "own.png 2 0", Saved.GetValue("StartingWallpaper") & " " & Saved.GetValue("StartingWallpaperStyle") & " " & Saved.GetValue("StartingWallpaperTile"))
         AppContext.MessageWin.Dispose()
     End Sub
 

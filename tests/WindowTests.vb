@@ -60,7 +60,7 @@ Public Class WindowTests
     <Fact>
     Public Sub RandomUpdateNeverRepeatsTheCurrentSite()
         StartChecking(1, 2)
-        AppContext.Settings.SetRegistryValue("RandomComics", "1")
+        AppContext.Settings.SetValue("RandomComics", "1")
         Dim Previous As String = String.Empty
         For Each Time As Integer In New Integer() {1, 2, 3, 4, 5, 6}
             Click("Update")
@@ -164,10 +164,10 @@ Public Class WindowTests
     Public Sub ClosingPutsTheUsersWallpaperBack()
         StartChecking()
         IO.File.WriteAllText(Folder & "own.bmp", String.Empty)
-        AppContext.Settings.SetRegistryValue("PreserveWallpaper", "1")
-        AppContext.Settings.SetRegistryValue("StartingWallpaper", Folder & "own.bmp")
-        AppContext.Settings.SetRegistryValue("StartingWallpaperStyle", "2")
-        AppContext.Settings.SetRegistryValue("StartingWallpaperTile", "0")
+        AppContext.Settings.SetValue("PreserveWallpaper", "1")
+        AppContext.Settings.SetValue("StartingWallpaper", Folder & "own.bmp")
+        AppContext.Settings.SetValue("StartingWallpaperStyle", "2")
+        AppContext.Settings.SetValue("StartingWallpaperTile", "0")
         Dim Desktop As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
         Desktop.SetValue("WallpaperStyle", "0")
         Desktop.SetValue("TileWallpaper", "1")
@@ -191,10 +191,10 @@ Public Class WindowTests
         Start()
         Dim Proxy As New WebServer.WebServer(Folder & "www", 0, "funny", "secret")
         UseProxy(Proxy.Port)
-        AppContext.Settings.SetRegistryValue("ProxyUsername", "funny")
-        AppContext.Settings.SetRegistryValue("ProxyPassword", "em0sHvhJeHAwpyFETwt0Yg==")
+        AppContext.Settings.SetValue("ProxyUsername", "funny")
+        AppContext.Settings.SetValue("ProxyPassword", "em0sHvhJeHAwpyFETwt0Yg==")
         Assert.True(IsOnline())
-        AppContext.Settings.SetRegistryValue("ProxyPassword", String.Empty)
+        AppContext.Settings.SetValue("ProxyPassword", String.Empty)
         Assert.False(IsOnline())
     End Sub
 
