@@ -200,11 +200,11 @@ Friend Module WallpaperRotator
 
     ''' <summary>
     ''' Downloads the site page and takes the picture link from the tag after the first "&lt;HR".
-    ''' With IsNeeded False the picture is stored per site and its path relative to the program's
+    ''' With AsWallpaper False the picture is stored per site and its path relative to the program's
     ''' folder is returned. With True it becomes currentpic.bmp and is set as wallpaper. Any markup
     ''' not found gives an empty result.
     ''' </summary>
-    Public Function PrepareWallpaper(ByVal Adresse As String, ByVal IsNeeded As Boolean) As String
+    Public Function PrepareWallpaper(ByVal Adresse As String, ByVal AsWallpaper As Boolean) As String
 
         Dim Adr As String
         Dim Teile As String
@@ -268,7 +268,7 @@ Friend Module WallpaperRotator
         IO.Directory.CreateDirectory("FilePath.Names")
         DownloadPage(Adr, "FilePath.Names" & HTMLFile)
 
-        If Not (IsNeeded) Then
+        If Not (AsWallpaper) Then
 
             If IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse & HTMLFile) Then
                 IO.File.Delete(AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse & HTMLFile)
@@ -355,11 +355,11 @@ Friend Module WallpaperRotator
 
                     ' Index 1 is COLOR_BACKGROUND. The COLORREF layout is 0x00BBGGRR, so red is
                     ' the low byte and blue the third byte.
-                    Dim Rot As Long = GetSysColor(1)
+                    Dim DesktopColor As Long = GetSysColor(1)
 
-                    aR = Rot Mod 256
-                    aG = (Rot And &HFF00FF00) / 256
-                    aB = (Rot And 16711680) / 65536
+                    aR = DesktopColor Mod 256
+                    aG = (DesktopColor And &HFF00FF00) / 256
+                    aB = (DesktopColor And 16711680) / 65536
 
                 End If
 
@@ -378,17 +378,17 @@ Friend Module WallpaperRotator
 
                 If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
                     Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
-                    Dim sColor As String
+                    Dim Wallpaper As String
 
-                    sColor = CType(aKey.GetValue("Wallpaper"), String)
+                    Wallpaper = CType(aKey.GetValue("Wallpaper"), String)
                     aKey.Close()
 
                     ' The user's own wallpaper and its style and tile values are saved only while
                     ' the registry does not point at currentpic.bmp. Later runs read the saved
                     ' path instead of our own file.
-                    If InStr(1, sColor.ToLower, "currentpic.bmp") = 0 Then
+                    If InStr(1, Wallpaper.ToLower, "currentpic.bmp") = 0 Then
 
-                        AppContext.Settings.SetValue("StartingWallpaper", sColor)
+                        AppContext.Settings.SetValue("StartingWallpaper", Wallpaper)
 
                         Dim Backg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
                         AppContext.Settings.SetValue("StartingWallpaperStyle", CType(Backg.GetValue("WallpaperStyle"), String))
@@ -398,12 +398,12 @@ Friend Module WallpaperRotator
                         Call AppContext.Settings.Save()
 
                     Else
-                        sColor = AppContext.Settings.GetValue("StartingWallpaper")
+                        Wallpaper = AppContext.Settings.GetValue("StartingWallpaper")
                     End If
 
-                    If IO.File.Exists(sColor) Then
+                    If IO.File.Exists(Wallpaper) Then
                         'Draw the Original Background
-                        Dim Original As New Bitmap(sColor)
+                        Dim Original As New Bitmap(Wallpaper)
                         Rechteck.DrawImage(Original, 0, 0, TitelBMP.Width, TitelBMP.Height)
                         Original.Dispose()
                     Else
@@ -520,19 +520,19 @@ Friend Module WallpaperRotator
     Public Sub ApplyWallpaper()
 
         Dim Pathkey As Microsoft.Win32.RegistryKey
-        Dim sColor As String
+        Dim Wallpaper As String
 
         If CDbl(AppContext.Settings.GetValue("PreserveWallpaper")) = 1 Then
 
-            sColor = AppContext.Settings.GetValue("StartingWallpaper")
+            Wallpaper = AppContext.Settings.GetValue("StartingWallpaper")
 
-            If IO.File.Exists(sColor) Then
+            If IO.File.Exists(Wallpaper) Then
                 Dim aKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
                 aKey.SetValue("TileWallpaper", AppContext.Settings.GetValue("StartingWallpaperTile"))
                 aKey.SetValue("WallpaperStyle", AppContext.Settings.GetValue("StartingWallpaperStyle"))
                 aKey.Close()
 
-                Call SystemParametersInfo(20, 0, sColor, 3)
+                Call SystemParametersInfo(20, 0, Wallpaper, 3)
                 Exit Sub
             End If
 
