@@ -3,12 +3,12 @@
 ''' </summary>
 Friend Module AppContext
 
-    Public Const ConfigFile As String = "Sites.xml"
-    Public Const MenusFile As String = "SiteData.xml"
-    Public Const HTMLMenusFile As String = "Funnies.html"
+    Public Const SitesFile As String = "Sites.xml"
+    Public Const SiteDataFile As String = "SiteData.xml"
+    Public Const ReportFile As String = "Funnies.html"
     Public Const SettingsFile As String = "Settings.xml"
     Public Const msgTitle As String = "Funnies"
-    Public Const MenusGesetzt As String = "The list of sites (" & ConfigFile & ") is missing. Funnies ends now."
+    Public Const SitesMissing As String = "The list of sites (" & SitesFile & ") is missing. Funnies ends now."
 
     Public Settings As Settings
     Public Crypto As CryptoHelper

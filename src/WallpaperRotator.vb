@@ -74,16 +74,16 @@ Friend Module WallpaperRotator
 
     Public Sub LoadWallpaperList()
 
-        If IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & ConfigFile) Then
+        If IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & SitesFile) Then
 
-            AppContext.Sites.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & ConfigFile)
+            AppContext.Sites.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & SitesFile)
         Else
-            MsgBox(MenusGesetzt, MsgBoxStyle.Critical, msgTitle)
+            MsgBox(SitesMissing, MsgBoxStyle.Critical, msgTitle)
             Application.Exit()
             Exit Sub
         End If
 
-        AppContext.SiteData.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & MenusFile)
+        AppContext.SiteData.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & SiteDataFile)
 
         'Delete the old listview
         AppContext.MessageWin.LVNewsGroups.Items.Clear()
@@ -185,14 +185,14 @@ Friend Module WallpaperRotator
                 Menu = Menu & "</TBODY></TABLE></CENTER></BODY></HTML>"
 
                 ' CreateText overwrites any earlier report.
-                Using oSave As IO.StreamWriter = IO.File.CreateText(AppDomain.CurrentDomain.BaseDirectory() & HTMLMenusFile)
+                Using oSave As IO.StreamWriter = IO.File.CreateText(AppDomain.CurrentDomain.BaseDirectory() & ReportFile)
                     oSave.WriteLine(Menu)
                 End Using
             Finally
                 SetBusy(False)
             End Try
 
-            System.Diagnostics.Process.Start(AppDomain.CurrentDomain.BaseDirectory & HTMLMenusFile)
+            System.Diagnostics.Process.Start(AppDomain.CurrentDomain.BaseDirectory & ReportFile)
 
         End If
 

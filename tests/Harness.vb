@@ -10,7 +10,7 @@ Friend Module Harness
 
     Public Sub Start()
         IO.File.WriteAllText(Folder & SettingsFile, ShippedSettings)
-        For Each File As String In New String() {MenusFile, HTMLMenusFile, "currentpic.bmp"}
+        For Each File As String In New String() {SiteDataFile, ReportFile, "currentpic.bmp"}
             IO.File.Delete(Folder & File)
         Next
         For Each Pictures As String In IO.Directory.GetDirectories(".", "FilePath.*")

@@ -20,7 +20,7 @@ Public Class StartTests
     <Fact>
     Public Sub NewSitesAreSeededFromTheSettingsAndStoredOnesKeepTheirValues()
         Start()
-        IO.File.WriteAllText(Folder & MenusFile, "<Pages><Page><Name>Cat Corner</Name><ImageScale>Unmodified</ImageScale><Active>1</Active></Page></Pages>")
+        IO.File.WriteAllText(Folder & SiteDataFile, "<Pages><Page><Name>Cat Corner</Name><ImageScale>Unmodified</ImageScale><Active>1</Active></Page></Pages>")
         AppContext.Settings.SetValue("Style", "Resize")
         AppContext.Settings.SetValue("DrawBorder", "No")
         AppContext.Settings.SetValue("Location", "3")
@@ -30,7 +30,7 @@ Public Class StartTests
         AppContext.MessageWin.Dispose()
 
         Dim Stored As New XMLPages
-        Stored.OpenXMLFile(Folder & MenusFile)
+        Stored.OpenXMLFile(Folder & SiteDataFile)
         Assert.Equal(3, Stored.NumberOfPages)
         Assert.True(Stored.ExistsSite("Name", "Office Hours"))
         Assert.Equal("Resize No 3 4 0", String.Join(" ", Stored.ReadXMLValue("ImageScale"), Stored.ReadXMLValue("ShowTitleBars"), Stored.ReadXMLValue("Position"), Stored.ReadXMLValue("ImageSize"), Stored.ReadXMLValue("Active")))
@@ -55,7 +55,7 @@ Public Class StartTests
     <Fact>
     Public Sub SiteDataIsWrittenAndReadAgain()
         Start()
-        AppContext.SiteData.OpenXMLFile(Folder & MenusFile)
+        AppContext.SiteData.OpenXMLFile(Folder & SiteDataFile)
         Assert.Equal(0, AppContext.SiteData.NumberOfPages)
         AppContext.SiteData.AddXMLValue("Name", "One")
         AppContext.SiteData.WriteXMLValue("Active", "1")
@@ -65,7 +65,7 @@ Public Class StartTests
         AppContext.SiteData.WriteXML()
 
         Dim Read As New XMLPages
-        Read.OpenXMLFile(Folder & MenusFile)
+        Read.OpenXMLFile(Folder & SiteDataFile)
         Assert.Equal(2, Read.NumberOfPages)
         Assert.Equal("One", Read.ReadXMLValue("Name"))
         Read.MoveToTheNextPage()

@@ -98,7 +98,7 @@ Public Class WindowTests
         ' throws Win32Exception here.
         Dim Opening As Exception = Record.Exception(Sub() Click("UpdateAll"))
         Assert.True(Opening Is Nothing OrElse TypeOf Opening.InnerException Is ComponentModel.Win32Exception)
-        Dim Report As String = IO.File.ReadAllText(Folder & HTMLMenusFile)
+        Dim Report As String = IO.File.ReadAllText(Folder & ReportFile)
         Dim Rows As Text.RegularExpressions.MatchCollection = Text.RegularExpressions.Regex.Matches(Report, "<TD>([^<]*)</TD><TD><A HREF=""([^""]*)""><IMG SRC=""([^""]*)"">")
         Assert.Equal(2, Rows.Count)
         Assert.Equal("Cat Corner http://www.example.com/comics/cats.html", Rows(0).Groups(2).Value & " " & Rows(0).Groups(1).Value)
@@ -120,9 +120,9 @@ Public Class WindowTests
             Assert.NotNull(Record.Exception(Sub() Click(Tag)))
             Assert.False(IsBusy, Tag)
         Next
-        IO.Directory.CreateDirectory(Folder & HTMLMenusFile)
+        IO.Directory.CreateDirectory(Folder & ReportFile)
         Dim Writing As Exception = Record.Exception(Sub() Click("UpdateAll"))
-        IO.Directory.Delete(Folder & HTMLMenusFile)
+        IO.Directory.Delete(Folder & ReportFile)
         Assert.NotNull(Writing)
         Assert.False(IsBusy)
         Assert.True(AppContext.MessageWin.rdUpdateNever.Enabled)
@@ -137,7 +137,7 @@ Public Class WindowTests
         UseProxy(CType(Closed.LocalEndpoint, Net.IPEndPoint).Port)
         Closed.Stop()
         Click("UpdateAll")
-        Assert.False(IO.File.Exists(Folder & HTMLMenusFile))
+        Assert.False(IO.File.Exists(Folder & ReportFile))
         AppContext.MessageWin.Dispose()
     End Sub
 
