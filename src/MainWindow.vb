@@ -5,7 +5,7 @@ Public Class MainWindow
     Inherits Form
 
     Friend WithEvents MCToolBar As New ToolBar
-    Friend WithEvents LVNewsGroups As New CheckedListBox
+    Friend WithEvents SiteList As New CheckedListBox
     Friend pbLoading As New PictureBox
     Friend WithEvents rdUpdateNever As New RadioButton
     Friend WithEvents rdUpdateAtStart As New RadioButton
@@ -23,7 +23,7 @@ Public Class MainWindow
         MCToolBar.Buttons.Add(New ToolBarButton("Update") With {.Tag = "Update"})
         MCToolBar.Buttons.Add(New ToolBarButton("Update all") With {.Tag = "UpdateAll"})
 
-        LVNewsGroups.SetBounds(8, 40, 200, 250)
+        SiteList.SetBounds(8, 40, 200, 250)
 
         Dim Updates As New GroupBox With {.Text = "Change the wallpaper"}
         Updates.SetBounds(216, 40, 216, 100)
@@ -44,7 +44,7 @@ Public Class MainWindow
         cbHideTitleBars.SetBounds(224, 228, 200, 24)
         pbLoading.SetBounds(400, 260, 32, 32)
 
-        Controls.AddRange(New Control() {LVNewsGroups, Updates, Browser, cbHideTitleBars, pbLoading, MCToolBar})
+        Controls.AddRange(New Control() {SiteList, Updates, Browser, cbHideTitleBars, pbLoading, MCToolBar})
     End Sub
 
     Private Sub AddOption(ByVal Group As GroupBox, ByVal Item As ButtonBase, ByVal Caption As String, ByVal Top As Integer)
@@ -69,8 +69,8 @@ Public Class MainWindow
         ApplyWallpaper()
     End Sub
 
-    Private Sub LVNewsGroups_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles LVNewsGroups.ItemCheck
-        AppContext.SiteData.ExistsSite("Name", CStr(LVNewsGroups.Items(e.Index)))
+    Private Sub SiteList_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles SiteList.ItemCheck
+        AppContext.SiteData.ExistsSite("Name", CStr(SiteList.Items(e.Index)))
         AppContext.SiteData.WriteXMLValue("Active", If(e.NewValue = CheckState.Checked, "1", "0"))
         AppContext.SiteData.WriteXML()
     End Sub
@@ -78,7 +78,7 @@ Public Class MainWindow
     Private Sub MCToolBar_ButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs) Handles MCToolBar.ButtonClick
         Select Case e.Button.Tag
             Case "View"
-                _currentWallpaper = CStr(LVNewsGroups.SelectedItem)
+                _currentWallpaper = CStr(SiteList.SelectedItem)
                 SetBusy(True)
                 Try
                     PrepareWallpaper(_currentWallpaper, True)

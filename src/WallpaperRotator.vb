@@ -86,7 +86,7 @@ Friend Module WallpaperRotator
         AppContext.SiteData.OpenXMLFile(AppDomain.CurrentDomain.BaseDirectory & SiteDataFile)
 
         'Delete the old listview
-        AppContext.MessageWin.LVNewsGroups.Items.Clear()
+        AppContext.MessageWin.SiteList.Items.Clear()
 
         ' SiteData is walked one page per pass, so the cursor must be reset here and advanced
         ' exactly once at the end of each pass.
@@ -108,21 +108,21 @@ Friend Module WallpaperRotator
                 AppContext.SiteData.WriteXMLValue("Active", "0")
                 AppContext.SiteData.WriteXML()
 
-                AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
+                AppContext.MessageWin.SiteList.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
             Else
                 'Check if the Site is active: active = checked, inactive = unchecked
                 If AppContext.SiteData.ReadXMLValue("Active") = "0" Then
-                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
+                    AppContext.MessageWin.SiteList.Items.Add(AppContext.Sites.ReadXMLValue("Name"), False)
                 Else
-                    AppContext.MessageWin.LVNewsGroups.Items.Add(AppContext.Sites.ReadXMLValue("Name"), True)
+                    AppContext.MessageWin.SiteList.Items.Add(AppContext.Sites.ReadXMLValue("Name"), True)
                 End If
             End If
             AppContext.Sites.MoveToTheNextPage()
         Next I
 
         'Select the first element in the List View-Control
-        If AppContext.MessageWin.LVNewsGroups.Items.Count > 0 Then
-            AppContext.MessageWin.LVNewsGroups.SelectedIndex = 0
+        If AppContext.MessageWin.SiteList.Items.Count > 0 Then
+            AppContext.MessageWin.SiteList.SelectedIndex = 0
         End If
 
     End Sub
@@ -563,9 +563,9 @@ Friend Module WallpaperRotator
         Dim Position As Integer
         Dim Zaehler As Integer
 
-        For Zaehler = 0 To AppContext.MessageWin.LVNewsGroups.Items.Count - 1
+        For Zaehler = 0 To AppContext.MessageWin.SiteList.Items.Count - 1
 
-            AppContext.SiteData.ExistsSite("Name", CStr(AppContext.MessageWin.LVNewsGroups.Items(Zaehler)))
+            AppContext.SiteData.ExistsSite("Name", CStr(AppContext.MessageWin.SiteList.Items(Zaehler)))
 
             If AppContext.SiteData.ReadXMLValue("Active") = "1" Then
 
@@ -573,9 +573,9 @@ Friend Module WallpaperRotator
                 ' Names is 1-based and slot 0 stays unused. Position is the 1-based slot of the
                 ' current wallpaper, or 0 when it is not among the active sites.
                 ReDim Preserve Names(Count)
-                Names(Count) = CStr(AppContext.MessageWin.LVNewsGroups.Items(Zaehler))
+                Names(Count) = CStr(AppContext.MessageWin.SiteList.Items(Zaehler))
 
-                If _currentWallpaper <> String.Empty AndAlso AppContext.MessageWin.LVNewsGroups.Items(Zaehler) = _currentWallpaper Then
+                If _currentWallpaper <> String.Empty AndAlso AppContext.MessageWin.SiteList.Items(Zaehler) = _currentWallpaper Then
                     Position = Count
                 End If
 

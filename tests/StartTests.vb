@@ -2,8 +2,8 @@ Public Class StartTests
 
     Private Function Listed() As String
         Dim Items As New Collections.Generic.List(Of String)
-        For I As Integer = 0 To AppContext.MessageWin.LVNewsGroups.Items.Count - 1
-            Items.Add(AppContext.MessageWin.LVNewsGroups.Items(I) & "=" & AppContext.MessageWin.LVNewsGroups.GetItemChecked(I))
+        For I As Integer = 0 To AppContext.MessageWin.SiteList.Items.Count - 1
+            Items.Add(AppContext.MessageWin.SiteList.Items(I) & "=" & AppContext.MessageWin.SiteList.GetItemChecked(I))
         Next
         Return String.Join(", ", Items)
     End Function
@@ -13,7 +13,7 @@ Public Class StartTests
         Start()
         AppContext.MessageWin.Show()
         Assert.Equal("Daily Doodle=False, Cat Corner=False, Office Hours=False", Listed())
-        Assert.Equal(0, AppContext.MessageWin.LVNewsGroups.SelectedIndex)
+        Assert.Equal(0, AppContext.MessageWin.SiteList.SelectedIndex)
         AppContext.MessageWin.Dispose()
     End Sub
 

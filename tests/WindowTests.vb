@@ -30,16 +30,16 @@ Public Class WindowTests
         Start()
         AppContext.MessageWin.Show()
         For Each Item As Integer In Items
-            AppContext.MessageWin.LVNewsGroups.SetItemChecked(Item, True)
+            AppContext.MessageWin.SiteList.SetItemChecked(Item, True)
         Next
     End Sub
 
     <Fact>
     Public Sub ChecksAreStoredAndSurviveARestart()
         StartChecking(0, 1)
-        AppContext.MessageWin.LVNewsGroups.SetItemChecked(0, False)
+        AppContext.MessageWin.SiteList.SetItemChecked(0, False)
         Restart()
-        Assert.Equal(New Integer() {1}, AppContext.MessageWin.LVNewsGroups.CheckedIndices.Cast(Of Integer)())
+        Assert.Equal(New Integer() {1}, AppContext.MessageWin.SiteList.CheckedIndices.Cast(Of Integer)())
         AppContext.MessageWin.Dispose()
     End Sub
 
@@ -83,7 +83,7 @@ Public Class WindowTests
     <Fact>
     Public Sub ViewShowsTheSelectedSite()
         StartChecking()
-        AppContext.MessageWin.LVNewsGroups.SelectedIndex = 1
+        AppContext.MessageWin.SiteList.SelectedIndex = 1
         Click("View")
         Assert.Equal("Cat Corner", _currentWallpaper)
         Assert.True(IO.File.Exists(Folder & "currentpic.bmp"))
@@ -115,7 +115,7 @@ Public Class WindowTests
         IO.File.WriteAllText(Folder & "www/www.example.com/comics/broken.html", "<HR><B>Today's strip</B><A href=img/missing.png></A>")
         AppContext.Sites.ExistsSite("Name", "Cat Corner")
         AppContext.Sites.WriteXMLValue("Content", "http://www.example.com/comics/broken.html")
-        AppContext.MessageWin.LVNewsGroups.SelectedIndex = 1
+        AppContext.MessageWin.SiteList.SelectedIndex = 1
         For Each Tag As String In New String() {"Update", "View"}
             Assert.NotNull(Record.Exception(Sub() Click(Tag)))
             Assert.False(IsBusy, Tag)
