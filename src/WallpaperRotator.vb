@@ -34,19 +34,15 @@ Friend Module WallpaperRotator
 
         IsBusy = bEnable
 
-        Dim bEnabledValue As Boolean
-
         If IsBusy = True Then
             AppContext.MessageWin.pbLoading.Enabled = True
             AppContext.MessageWin.Cursor = Cursors.WaitCursor
-            bEnabledValue = False
         Else
             AppContext.MessageWin.pbLoading.Enabled = False
             AppContext.MessageWin.Cursor = Cursors.Arrow
-            bEnabledValue = True
         End If
 
-        SetControlsEnabled(bEnabledValue)
+        SetControlsEnabled(Not IsBusy)
 
     End Sub
 
@@ -220,13 +216,13 @@ Friend Module WallpaperRotator
         Teile = DownloadPage(AppContext.Sites.ReadXMLValue("Content"), String.Empty)
         Start = InStr(1, Teile, "<HR", CompareMethod.Binary)
 
-        If Start = 0 Then Return (String.Empty)
+        If Start = 0 Then Return String.Empty
 
         ' The search starts 24 characters past the "<HR" match. For example, Start 10 searches
         ' from 34, and Adr1 is the text from 34 up to the next ">".
         Ende = InStr(Start + 24, Teile, ">")
 
-        If Ende = 0 Then Return (String.Empty)
+        If Ende = 0 Then Return String.Empty
 
         Dim Adr1 As String = Mid(Teile, Start + 24, Ende - Start - 24)
 
@@ -234,7 +230,7 @@ Friend Module WallpaperRotator
         ' also fits the original text.
         Start = InStr(1, Adr1.ToLower, "href=", CompareMethod.Binary)
 
-        If Start = 0 Then Return (String.Empty)
+        If Start = 0 Then Return String.Empty
 
         Adr = Mid(Adr1, Start + 5)
 
@@ -257,7 +253,7 @@ Friend Module WallpaperRotator
 
         ' The slash is removed before the check. Names with a directory or volume separator or
         ' ".." are refused, so the file cannot land outside the target folders.
-        If Not IsPlainFileName(HTMLFile.TrimStart("/"c)) Then Return (String.Empty)
+        If Not IsPlainFileName(HTMLFile.TrimStart("/"c)) Then Return String.Empty
 
         ' This temporary path is relative to the current directory, while the picture folders
         ' below use BaseDirectory.
@@ -268,7 +264,7 @@ Friend Module WallpaperRotator
         IO.Directory.CreateDirectory("FilePath.Names")
         DownloadPage(Adr, "FilePath.Names" & HTMLFile)
 
-        If Not (AsWallpaper) Then
+        If Not AsWallpaper Then
 
             If IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse & HTMLFile) Then
                 IO.File.Delete(AppDomain.CurrentDomain.BaseDirectory & "FilePath.Pictures" & Adresse & HTMLFile)
@@ -282,7 +278,7 @@ Friend Module WallpaperRotator
             Catch
             End Try
 
-            Return ("FilePath.Pictures" & Adresse & HTMLFile)
+            Return "FilePath.Pictures" & Adresse & HTMLFile
 
         Else
 
@@ -365,8 +361,6 @@ Friend Module WallpaperRotator
 
                 Dim Rahmen As New SolidBrush(System.Drawing.Color.FromArgb(255, aR, aG, aB))
 
-                Dim Bild2 As New Bitmap(BMP)
-
                 Dim CoordX As Integer = 0
                 Dim CoordY As Integer
 
@@ -439,12 +433,11 @@ Friend Module WallpaperRotator
                 End Select
 
                 'Place the picture on the screen-sized image
-                Rechteck.DrawImage(Bild2, CoordX, CoordY, Bild2.Width, Bild2.Height)
+                Rechteck.DrawImage(BMP, CoordX, CoordY, BMP.Width, BMP.Height)
 
                 TitelBMP.Save(AppDomain.CurrentDomain.BaseDirectory & "currentpic.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
 
                 Graphic = Nothing
-                Bild2 = Nothing
 
                 ' A Bitmap opened from a file keeps that file locked until it is released. The
                 ' collection must run before the delete below.
@@ -500,7 +493,7 @@ Friend Module WallpaperRotator
             ' change. The ANSI alias requires a path that fits the ANSI code page.
             Call SystemParametersInfo(20, 0, AppDomain.CurrentDomain.BaseDirectory & "currentpic.bmp", 3)
 
-            Return ("FilePath.Pictures" & HTMLFile)
+            Return "FilePath.Pictures" & HTMLFile
         End If
 
     End Function
@@ -594,7 +587,7 @@ Friend Module WallpaperRotator
                         ' This yields 1 to Count. The loop retries until the result differs from
                         ' the current slot, so with two or more active sites the same one is never
                         ' picked twice in a row.
-                        Zaehler = Int((Count - 1 + 1) * Rnd() + 1)
+                        Zaehler = Int(Count * Rnd() + 1)
                         Application.DoEvents()
                     Loop While Zaehler = Position
                     Position = Zaehler
