@@ -11,7 +11,7 @@ Friend Module WallpaperRotator
     Private Declare Function SystemParametersInfo Lib "user32" Alias "SystemParametersInfoA" (ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
 
     ''' <summary>
-    ''' Gets the boutton's Index by it's Tag
+    ''' Gets the button's Index by its Tag
     ''' </summary>
     ''' <param name="sTag">the button's tag</param>
     ''' <returns>Index of the Button</returns>
