@@ -79,8 +79,6 @@ Friend Module InternetHelper
                 Result = String.Empty
             End If
 
-            Downloader = Nothing
-
             System.GC.Collect()
             System.GC.WaitForPendingFinalizers()
 
